@@ -180,15 +180,15 @@ Public Class Form1
 
         'Save LFP file path and name into variables
         ofile_path = cbofile.Text
-        ' Keeps the text after the last backslash. A path with no backslash is kept whole.
-        ofile_name = Strings.Right(ofile_path, Len(ofile_path) - InStrRev(ofile_path, "\"))
+        ' Keeps the text after the last directory separator. A path with none is kept whole.
+        ofile_name = Strings.Right(ofile_path, Len(ofile_path) - InStrRev(ofile_path, System.IO.Path.DirectorySeparatorChar))
 
         'This is the folder of the LFP file
         run_name = cbofile.Text
-        If InStrRev(run_name, "\") > 0 Then
-            ' With no backslash in the path, test stays Nothing and setting watchmerge.Path below
-            ' fails.
-            test = Strings.Left(run_name, InStrRev(run_name, "\") - 1)
+        If InStrRev(run_name, System.IO.Path.DirectorySeparatorChar) > 0 Then
+            ' With no directory separator in the path, test stays Nothing and setting
+            ' watchmerge.Path below fails.
+            test = Strings.Left(run_name, InStrRev(run_name, System.IO.Path.DirectorySeparatorChar) - 1)
         End If
         Try
             ' If no file has been loaded, the_array1 is Nothing and UBound throws
