@@ -96,7 +96,21 @@ Public Class Form1Tests
     <Fact>
     Public Sub TransferAndClosingReachTheLicenceLibrary()
         Dim form As New Form1()
-        Run(form, "MenuItem7_Click", form, EventArgs.Empty)
-        Run(form, "Form1_Closing", form, New System.ComponentModel.CancelEventArgs())
+        Assert.Null(Record.Exception(Sub() Run(form, "MenuItem7_Click", form, EventArgs.Empty)))
+        Assert.Null(Record.Exception(Sub() Run(form, "Form1_Closing", form, New System.ComponentModel.CancelEventArgs())))
+    End Sub
+
+    ' The built program, started as its users start it, ends by itself at the refused licence check.
+    <Fact>
+    Public Sub StartEndsAtRefusedLicenceCheck()
+        Dim exe As String = GetType(Form1).Assembly.Location
+        Dim onMono As Boolean = Type.GetType("Mono.Runtime") IsNot Nothing
+        Dim startInfo As New ProcessStartInfo(If(onMono, "mono", exe), If(onMono, """" & exe & """", "")) With {.UseShellExecute = False}
+        Using program As Process = Process.Start(startInfo)
+            Dim ended As Boolean = program.WaitForExit(60000)
+            If Not ended Then program.Kill()
+            Assert.True(ended, "The start did not end within 60 s.")
+            Assert.Equal(0, program.ExitCode)
+        End Using
     End Sub
 End Class
