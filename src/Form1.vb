@@ -106,7 +106,7 @@ Public Class Form1
     End Sub
     ''' <summary>
     ''' Reads the whole file with the system ANSI code page and stores the grid in the_array1, which
-    ''' Button2_Click reads. Returns Nothing on any error.
+    ''' Button2_Click reads. Returns Nothing on any error and leaves the_array1 Nothing.
     ''' </summary>
     Private Function readfile(ByVal file_name As String)
         Try
@@ -144,6 +144,7 @@ Public Class Form1
             ' the callers check.
             readfile = the_array1
         Catch excError As Exception
+            the_array1 = Nothing
             MessageBox.Show(excError.Message)
         End Try
     End Function
@@ -236,7 +237,7 @@ Public Class Form1
             num = Rbg & "Begbates" & Rbg & Fd & Rbg & "Endbates" & Rbg & Fd & _
                         Rbg & "Begattach" & Rbg & Fd & Rbg & "Endattach" & Rbg
 
-            ofile2.WriteLine(num, System.Text.Encoding.Default)
+            ofile2.WriteLine(num)
             num = ""
 
             ' Only column 1 (bates) and column 2 (flag) decide the output. The array width comes
@@ -288,7 +289,7 @@ Public Class Form1
 
                         num = Rbg & parntA & Rbg & Fd & Rbg & begatX & Rbg & Fd & Rbg & _
                               child_beg_t & Rbg & Fd & Rbg & child_end_t & Rbg
-                        ofile2.WriteLine(num, System.Text.Encoding.Default)
+                        ofile2.WriteLine(num)
                         num = ""
 
                     Else
@@ -339,7 +340,7 @@ Public Class Form1
                                 ' 0003,0004,0001,0004.
                                 num = Rbg & parntA & Rbg & Fd & Rbg & begatX & Rbg & Fd & Rbg & _
                                       endattX & Rbg & Fd & Rbg & ender & Rbg
-                                ofile2.WriteLine(num, System.Text.Encoding.Default)
+                                ofile2.WriteLine(num)
                                 num = ""
 
                             Else
@@ -360,7 +361,7 @@ Public Class Form1
                                 num = Rbg & parntA & Rbg & Fd & Rbg & begatX & Rbg & Fd & Rbg & _
                                       child_beg_t & Rbg & Fd & Rbg & child_end_t & Rbg
 
-                                ofile2.WriteLine(num, System.Text.Encoding.Default)
+                                ofile2.WriteLine(num)
                                 num = ""
                             End If
 
@@ -382,7 +383,7 @@ Public Class Form1
                             num = Rbg & parntA & Rbg & Fd & Rbg & begatX & Rbg & Fd & Rbg & _
                                       child_beg_t & Rbg & Fd & Rbg & child_end_t & Rbg
 
-                            ofile2.WriteLine(num, System.Text.Encoding.Default)
+                            ofile2.WriteLine(num)
                             num = ""
                         ElseIf lnnext = "C" Then
                             'continuation of rows for attachements
@@ -400,7 +401,7 @@ Public Class Form1
 
                             num = Rbg & parntA & Rbg & Fd & Rbg & begatX & Rbg & Fd & Rbg & _
                                   endattX & Rbg & Fd & Rbg & ender & Rbg
-                            ofile2.WriteLine(num, System.Text.Encoding.Default)
+                            ofile2.WriteLine(num)
                             num = ""
                         End If
                         ' Putting m back to the parent index makes the For loop's Next go on to
@@ -423,7 +424,7 @@ Public Class Form1
                         num = Rbg & beg_childa & Rbg & Fd & Rbg & ed_childa & Rbg & Fd & Rbg & _
                               child_beg_t & Rbg & Fd & Rbg & child_end_t & Rbg
 
-                        ofile2.WriteLine(num, System.Text.Encoding.Default)
+                        ofile2.WriteLine(num)
                         num = ""
                     Else
                         ' Special process for an attachment in the middle of the file. 
@@ -462,7 +463,7 @@ Public Class Form1
 
                         num = Rbg & beg_childa & Rbg & Fd & Rbg & ed_childa & Rbg & Fd & Rbg & _
                               child_beg_t & Rbg & Fd & Rbg & child_end_t & Rbg
-                        ofile2.WriteLine(num, System.Text.Encoding.Default)
+                        ofile2.WriteLine(num)
                         num = ""   ' reset the variable
                         ' Putting m back to C hands the blank rows that follow this child back to
                         ' the For loop; they match no flag branch and write nothing.
@@ -487,10 +488,10 @@ Public Class Form1
             MessageBox.Show(excError.Message)
         Finally
             If Not (ofile2 Is Nothing) Then ofile2.Close()
+            ' Raising stops only after the writer is closed, so writing the output file can itself
+            ' trigger OnCreate.
+            If Not (watchmerge Is Nothing) Then watchmerge.EnableRaisingEvents = False
         End Try
-        ' Raising stops only after the writer is closed in Finally, so writing the output file can
-        ' itself trigger OnCreate.
-        If Not (watchmerge Is Nothing) Then watchmerge.EnableRaisingEvents = False
     End Sub
     Private Shared Sub OnCreate(ByVal source As Object, ByVal e As System.IO.FileSystemEventArgs)
         MessageBox.Show("The file '" & e.Name & _

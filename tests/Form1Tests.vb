@@ -40,6 +40,23 @@ Public Class Form1Tests
         End Try
     End Function
 
+    ' Calls a handler that shows modal message boxes, closes each one as it opens, and returns
+    ' their captions.
+    Private Shared Function Answering(ByVal handler As Action) As List(Of String)
+        Dim captions As New List(Of String)
+        Using closer As New Timer() With {.Interval = 100}
+            AddHandler closer.Tick, Sub()
+                                        For Each box As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                            captions.Add(box.Text)
+                                            box.Close()
+                                        Next
+                                    End Sub
+            closer.Start()
+            handler()
+        End Using
+        Return captions
+    End Function
+
     <Fact>
     Public Sub ReadfileLoadsGridOfCrlfFileEndingInBlankLines()
         Dim lfpFile As String = Path.GetTempFileName()
@@ -67,6 +84,25 @@ Public Class Form1Tests
                       """0005"",""0005"",""0005"",""0005"""}, lines)
         Assert.Equal("Finish", form.StatusBar.Panels(0).Text)
         Assert.Equal(form.StatusBar.progressBar.Maximum, form.StatusBar.progressBar.Value)
+    End Sub
+
+    <Fact>
+    Public Sub FailedLoadOfNewFileLeavesNothingToConvert()
+        Dim form As New Form1()
+        Dim captions As List(Of String) = Answering(Sub() Assert.Throws(Of FileNotFoundException)(Function() Convert(form, "0001,D", "0002, ,extra")))
+
+        Assert.Equal({"", "Error"}, captions)
+    End Sub
+
+    <Fact>
+    Public Sub FirstRowWithoutDocumentFlagStopsConversionAndWatcher()
+        For Each flag As String In {" ", "C"}
+            Dim form As New Form1()
+            Dim captions As List(Of String) = Answering(Sub() Convert(form, "0001," & flag, "0002,D"))
+
+            Assert.Equal({"Validation"}, captions)
+            Assert.False(form.watchmerge.EnableRaisingEvents)
+        Next
     End Sub
 
     <Fact>
