@@ -110,7 +110,7 @@ Public Class Form1
     ''' </summary>
     Private Function readfile(ByVal file_name As String)
         Try
-            Dim lastrow, lastcol As Long
+            Dim tailrows As Long
             Dim file As New StreamReader(file_name, System.Text.Encoding.Default)
             whole_file = file.ReadToEnd
             file.Close()
@@ -119,13 +119,12 @@ Public Class Form1
             lines = whole_file.Split(vbCr)
 
 
-            Dim CELL_VALUE2 As String = lines(0)
-            lastcol = getrows()
+            tailrows = getrows()
             'with the first row in mind, get the number of columns
             R = 0
             Dim cols() As String = Split(lines(R), ",")
             ' Check every row in the grid
-            ReDim the_array1(lines.Length - lastcol, cols.Length - 1)
+            ReDim the_array1(lines.Length - tailrows, cols.Length - 1)
             For R = 0 To the_array1.GetUpperBound(0)
                 ' Split each row of data from the csv file with a comma
                 Dim values() As String = Split(lines(R), ",")
