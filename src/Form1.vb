@@ -171,7 +171,7 @@ Public Class Form1
         getrows = irow
     End Function
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim ofile_path, ofile_name, run_name, test, num, Fd, Rbg As String
+        Dim ofile_path, ofile_name, run_name, lfp_folder, num, Fd, Rbg As String
         Dim Bgtt, Ed_begb, Flg, Beg, Eatt, parntA, lnnext, begatX, endattX, ender As String
         Dim child_beg_t, child_end_t, beg_childa, ed_childa As String
         Dim C, numrows, parnt, blankexp As Long
@@ -186,9 +186,9 @@ Public Class Form1
         'This is the folder of the LFP file
         run_name = cbofile.Text
         If InStrRev(run_name, System.IO.Path.DirectorySeparatorChar) > 0 Then
-            ' With no directory separator in the path, test stays Nothing and setting
+            ' With no directory separator in the path, lfp_folder stays Nothing and setting
             ' watchmerge.Path below fails.
-            test = Strings.Left(run_name, InStrRev(run_name, System.IO.Path.DirectorySeparatorChar) - 1)
+            lfp_folder = Strings.Left(run_name, InStrRev(run_name, System.IO.Path.DirectorySeparatorChar) - 1)
         End If
         Try
             ' If no file has been loaded, the_array1 is Nothing and UBound throws
@@ -223,7 +223,7 @@ Public Class Form1
             ' Watcher events run on a thread-pool thread. OnCreate is Shared and touches no
             ' controls, only a message box.
             watchmerge = New FileSystemWatcher()
-            watchmerge.Path = test
+            watchmerge.Path = lfp_folder
             watchmerge.NotifyFilter = System.IO.NotifyFilters.DirectoryName
             watchmerge.NotifyFilter = (watchmerge.NotifyFilter Or System.IO.NotifyFilters.FileName)
             watchmerge.NotifyFilter = (watchmerge.NotifyFilter Or System.IO.NotifyFilters.Attributes)
