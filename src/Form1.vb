@@ -271,7 +271,6 @@ Public Class Form1
                     ' Check to see if the line is already the last row.
                     If m = UBound(the_array1, 1) Then
                         ' Write out the row here then...
-                        parntA = parntA
                         begatX = parntA
                         child_beg_t = parntA
                         child_end_t = begatX
@@ -344,8 +343,6 @@ Public Class Form1
 
                             Else
                                 begatX = the_array1(blankexp, 1)
-                                parntA = parntA
-                                begatX = begatX
                                 child_beg_t = parntA
                                 child_end_t = begatX
 
@@ -366,8 +363,6 @@ Public Class Form1
 
                         ElseIf lnnext = "P" Or lnnext = "D" Or lnnext = "A" Or lnnext = "B" Or lnnext = "F" Then
                             begatX = the_array1(parnt, 1)
-                            parntA = parntA
-                            begatX = begatX
                             child_beg_t = parntA
                             child_end_t = begatX
 
@@ -415,7 +410,6 @@ Public Class Form1
                     ' A C row on the last line is a single-page attachment, so begin and end are
                     ' the same.
                     If m = UBound(the_array1, 1) Then
-                        beg_childa = beg_childa
                         ed_childa = beg_childa
                         child_beg_t = endattX
                         child_end_t = ender
