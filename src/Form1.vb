@@ -42,9 +42,9 @@ Public Class Form1
 
 #Region " Initialize the StatusBar. "
     Private Sub InitializeStatusBar()
-        Dim StatusLabel As Object = New StatusBarPanel
-        Dim StatusSpace As Object = New StatusBarPanel
-        Dim StatusTime As Object = New StatusBarPanel
+        Dim StatusLabel As New StatusBarPanel
+        Dim StatusSpace As New StatusBarPanel
+        Dim StatusTime As New StatusBarPanel
 
         ' This StatusBarPanel displays the status messages:
         StatusLabel.Text = "Ready"              ' Initial text value
